@@ -275,7 +275,7 @@ Public Class MainBandwidth
             Dim xmlReader1 As New System.Xml.XmlTextReader(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\daily.xml")
             xmlReader1.XmlResolver = Nothing
             Dim xelement1 As System.Xml.Linq.XElement = System.Xml.Linq.XElement.Load(xmlReader1)
-            today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") + Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") 'sets today date in yyyymmdd format
+            today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) & Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") & Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") 'sets today date in yyyymmdd format
 
             For i = 0 To xelement1.Elements.Count - 1 'this loops through each element which is in format yyyymmdd
                 ' Records are read by position: the first child is the day key, and the second and
@@ -406,7 +406,7 @@ Public Class MainBandwidth
                 Dim xmlreader1 As New System.Xml.XmlTextReader(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\daily.xml")
                 xmlreader1.XmlResolver = Nothing
                 Dim xelement1 As System.Xml.Linq.XElement = System.Xml.Linq.XElement.Load(xmlreader1)
-                today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") + Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") 'sets today date in yyyymmdd format
+                today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) & Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") & Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") 'sets today date in yyyymmdd format
 
                 For i = 0 To xelement1.Elements.Count - 1 'this loops through each element which is in format yyyymmdd
                     If today_date = xelement1.Elements.ElementAt(i).Elements.ElementAt(0).Value Then
@@ -449,7 +449,7 @@ Public Class MainBandwidth
             xmlreader1.XmlResolver = Nothing
             Dim xelement1 As System.Xml.Linq.XElement = System.Xml.Linq.XElement.Load(xmlreader1)
             Dim today_date As String
-            today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00")
+            today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) & Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00")
 
             For i = 0 To xelement1.Elements.Count - 1  'this loops through each element which is in format yyyymmdd
 
@@ -480,7 +480,7 @@ Public Class MainBandwidth
         Dim recordexists As Integer
         filename = "\Bandwidth Usage Monitor\daily.xml"
         recordexists = 0
-        today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) + Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") + Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00")
+        today_date = DatePart(DateInterval.Year, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) & Format(DatePart(DateInterval.Month, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00") & Format(DatePart(DateInterval.Day, Now, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1), "00")
 
         daily_DS = New DataSet
         daily_DS.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & filename)

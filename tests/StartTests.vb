@@ -21,7 +21,7 @@ Public Class StartTests
                            StartMainForm()
                            Dim daily = ReadDaily()
                            Assert.Equal(1, daily.Count)
-                           Assert.Equal(("0", "0"), (daily(0).In, daily(0).Out))
+                           Assert.Equal((TodayKey, "0", "0"), (daily(0).Day, daily(0).In, daily(0).Out))
                            Assert.Equal("Wireless Network Connection", Setting("network_name"))
                            Assert.Equal({"Unchecked", "Unchecked", "100", "100", "3", "10"},
                                         {Setting("startup"), Setting("displaybar"), Setting("displaybar_left"), Setting("displaybar_top"), Setting("dailylimit"), Setting("monthlylimit")})
