@@ -71,24 +71,30 @@ Module Harness
     End Function
 
     ''' <summary>
-    ''' From now on, on this thread, each message box that opens is answered with the given button.
-    ''' Their texts are gathered in the returned list.
+    ''' From now on, on this thread, the message boxes that open are answered with the given
+    ''' buttons in turn, the last one for all the rest. Their texts are gathered in the returned list.
     ''' </summary>
-    Public Function AnswerMessageBoxes(answer As DialogResult) As List(Of String)
+    Public Function AnswerMessageBoxes(ParamArray answers As DialogResult()) As List(Of String)
         Dim texts As New List(Of String)
         Dim poll As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler poll.Tick, Sub()
                                   For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType.Name = "MessageBoxForm" AndAlso f.Visible).ToList
+                                      box.DialogResult = answers(Math.Min(texts.Count, answers.Length - 1))
                                       texts.Add(box.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
-                                      box.DialogResult = answer
                                   Next
                               End Sub
         poll.Start()
         Return texts
     End Function
 
-    ''' <summary>Calls a form's own (private) event handler, as its event would.</summary>
+    ''' <summary>Calls a form's own private method: an event handler as its event would.</summary>
     Public Sub CallHandler(target As Object, name As String, Optional e As EventArgs = Nothing)
-        target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {target, If(e, EventArgs.Empty)})
+        Dim method = target.GetType.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        method.Invoke(target, If(method.GetParameters.Length = 0, Nothing, {target, If(e, EventArgs.Empty)}))
     End Sub
+
+    ''' <summary>Mono's registry lacks the Run key that Windows always has: it is made in the tests' home.</summary>
+    Public Function RunKey() As Microsoft.Win32.RegistryKey
+        Return Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+    End Function
 End Module
