@@ -2,7 +2,26 @@ Imports Bandwidth_Usage_Monitor
 
 Public Class TrayTests
     <Fact>
-    Sub ClosingHidesToTheTrayWhichShowsTheRatesAndReturnsToToday()
+    Sub ClosingHidesToTheTrayWhichRestoresShowsTheRatesAndReturnsToToday()
+        ' The left click runs inside the program's message loop: under Xvfb with no window manager,
+        ' Mono takes a window that was shown and hidden outside it as no longer minimised.
+        RunOnNewThread(Sub()
+                           WriteDaily((TodayKey, 0, 0))
+                           WriteSettings()
+                           Dim main = Global.Bandwidth_Usage_Monitor.My.Forms.MainBandwidth
+                           Dim shown As (Before As Boolean, After As Boolean, State As FormWindowState)
+                           Dim click As New Windows.Forms.Timer With {.Interval = 500}
+                           AddHandler click.Tick, Sub()
+                                                      click.Stop()
+                                                      shown.Before = main.Visible
+                                                      CallHandler(main, "SystemTray_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                                                      shown = (shown.Before, main.Visible, main.WindowState)
+                                                      Application.ExitThread()
+                                                  End Sub
+                           click.Start()
+                           Application.Run(main)
+                           Assert.Equal((False, True, FormWindowState.Normal), shown)
+                       End Sub)
         RunOnNewThread(Sub()
                            WriteDaily((TodayKey, 0, 0))
                            WriteSettings()
