@@ -169,11 +169,11 @@ Public Class MainBandwidth
 
         ' A reading in KB is divided by m_Dx to get graph units. For example, 90 KB gives 30,
         ' which is drawn 30 pixels up from the bottom. Only the IN line is clamped.
-        new_value = Val(CurrentIN.Text) / m_Dx
+        new_value = CDbl(CurrentIN.Text) / m_Dx
         If new_value > 50 Then new_value = 48
         newGR.DrawLine(Pens.Green, picGraph.Width - 1 - m_Dx, m_OldValueIN, picGraph.Width - 1, new_value)
         m_OldValueIN = new_value
-        new_value = Val(currentOUT.Text) / m_Dx
+        new_value = CDbl(currentOUT.Text) / m_Dx
         newGR.DrawLine(Pens.Red, picGraph.Width - 1 - m_Dx, m_OldValueOUT, picGraph.Width - 1, new_value)
         m_OldValueOUT = new_value
         picGraph.Image = newBMP

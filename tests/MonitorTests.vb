@@ -40,6 +40,20 @@ Public Class MonitorTests
     End Sub
 
     <Fact>
+    Sub GraphDrawsARateOfOver1000KBpsAtTheTop()
+        RunOnNewThread(Sub()
+                           WriteDaily((TodayKey, 0, 0))
+                           WriteSettings(network:="lo")
+                           Dim main = StartTests.StartMainForm()
+                           CallHandler(main, "Timer1_Tick")
+                           SendOverLoopback(1100000)
+                           CallHandler(main, "Timer2_Tick")
+                           Dim graph = DirectCast(main.picGraph.Image, Bitmap)
+                           Assert.Contains(Color.Green.ToArgb, Enumerable.Range(0, 5).Select(Function(y) graph.GetPixel(graph.Width - 1, y).ToArgb))
+                       End Sub)
+    End Sub
+
+    <Fact>
     Sub LimitBarHoverShowsTheUsedPartOfTheDailyLimit()
         RunOnNewThread(Sub()
                            WriteDaily((TodayKey, 1024 * MB, 512 * MB))
