@@ -10,9 +10,9 @@ Public Class MainBandwidth
     Public daily_limit_value As Integer
     Public monthly_limit_value As Integer
     ''' <summary>
-    ''' Timer1 and Timer2 alternate. This tick records the adapter's byte counters as a baseline and
-    ''' hands over to Timer2. If no adapter name matches Network_Name, Timer2 is never started and
-    ''' nothing is measured.
+    ''' This tick records the adapter's byte counters as the first baseline and hands over to Timer2,
+    ''' which then keeps measuring. If no adapter name matches Network_Name, Timer2 is never started
+    ''' and nothing is measured.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
@@ -37,9 +37,9 @@ Public Class MainBandwidth
 
 
     ''' <summary>
-    ''' This measures the bytes moved since Timer1's baseline, about one 700 ms interval. It adds
-    ''' them to the daily and report totals, updates the limit bar and the unit boxes, then hands
-    ''' back to Timer1 for a fresh baseline.
+    ''' This measures the bytes moved since the last baseline, about one 700 ms interval. It adds
+    ''' them to the daily and report totals, updates the limit bar and the unit boxes, then takes
+    ''' the counters it read as the next baseline, so no bytes fall between two ticks.
     ''' </summary>
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         Try
@@ -136,8 +136,8 @@ Public Class MainBandwidth
                     EXTRA_BYTES = EXTRA_MEGS Mod (1024 * 1024)
                     BytesS.Text = Int(EXTRA_BYTES / 1024)
 
-                    Timer2.Enabled = False
-                    Timer1.Enabled = True
+                    PrevRec = adapterStats.BytesReceived
+                    PrevSend = adapterStats.BytesSent
 
 
                     ' This check reads only the megabyte box of the received total, which is the

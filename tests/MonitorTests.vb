@@ -32,10 +32,15 @@ Public Class MonitorTests
                            Assert.True(main.Timer2.Enabled)
                            SendOverLoopback(300000)
                            CallHandler(main, "Timer2_Tick")
-                           Assert.True(main.Timer1.Enabled)
                            Assert.True(CDbl(main.CurrentIN.Text) >= 300000 / 1024)
                            Assert.True(Val(main.DailyIn.Text) >= 300000 AndAlso Val(main.DailyOut.Text) >= 300000)
                            Assert.True(Val(main.BytesR.Text) >= Int(300000 / 1024))
+                           ' Bytes moved after a measurement count too, over the next two ticks of the running timers.
+                           SendOverLoopback(200000)
+                           For Each tick In {1, 2}
+                               CallHandler(main, If(main.Timer1.Enabled, "Timer1_Tick", "Timer2_Tick"))
+                           Next
+                           Assert.True(Val(main.DailyIn.Text) >= 500000)
                        End Sub)
     End Sub
 
