@@ -176,7 +176,10 @@ Public Class MainBandwidth
         new_value = CDbl(currentOUT.Text) / m_Dx
         newGR.DrawLine(Pens.Red, picGraph.Width - 1 - m_Dx, m_OldValueOUT, picGraph.Width - 1, new_value)
         m_OldValueOUT = new_value
+        newGR.Dispose()
+        Dim oldBMP As Image = picGraph.Image
         picGraph.Image = newBMP
+        oldBMP.Dispose()
 
 
 

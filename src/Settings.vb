@@ -72,10 +72,14 @@ Public Class Settings
     Private Sub startup_chk_CheckedChanged(sender As Object, e As EventArgs) Handles startup_chk.CheckedChanged
         If startup_chk.CheckState = CheckState.Checked Then
             ' Set value for executable startup path - True/HKCU/Subkey/Value/Program Path   
-            Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True).SetValue("Startup", Application.ExecutablePath) ' Write value to registry.
+            Using run_key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                run_key.SetValue("Startup", Application.ExecutablePath) ' Write value to registry.
+            End Using
         Else
             ' Clear value for executable startup path - True/HKCU/Subkey/Value/Empty
-            Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True).SetValue("Startup", "") ' clear value in registry.
+            Using run_key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+                run_key.SetValue("Startup", "") ' clear value in registry.
+            End Using
         End If
     End Sub
 
