@@ -6,23 +6,23 @@ Public Class Settings
             cmb_network.Items.Add(item.Name)
         Next
 
-        Dim sett_path As New DataSet ' Dataset for settings file
+        Dim settings_ds As New DataSet ' Dataset for settings file
         ' The file must exist and yield at least one table, since Tables(0) is used without a
         ' check.
-        sett_path.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path) ' Fill Dataset with settings values from xml
+        settings_ds.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path) ' Fill Dataset with settings values from xml
 
         ' Every row is applied in turn, so with several rows the last one shows in the UI, while
         ' saving writes only row 0.
-        For i As Integer = 0 To sett_path.Tables(0).Rows.Count - 1 ' Load the settings from xml to the UI
+        For i As Integer = 0 To settings_ds.Tables(0).Rows.Count - 1 ' Load the settings from xml to the UI
             ' Selects the network from combo to highlight it. i.e wireless or ethernet
             For x As Integer = 0 To cmb_network.Items.Count - 1
                 ' Matches on the adapter name stored in column 0; if no adapter has that name,
                 ' nothing is selected.
-                If cmb_network.Items(x) = sett_path.Tables(0).Rows(i)(0) Then cmb_network.SelectedItem = sett_path.Tables(0).Rows(i)(0)
+                If cmb_network.Items(x) = settings_ds.Tables(0).Rows(i)(0) Then cmb_network.SelectedItem = settings_ds.Tables(0).Rows(i)(0)
 
             Next
             ' Sets check box to checked if program is set to startup automatically with windows
-            If sett_path.Tables(0).Rows(i)(1) = "Checked" Then
+            If settings_ds.Tables(0).Rows(i)(1) = "Checked" Then
                 ' Changing the state here raises CheckedChanged when it differs from the current
                 ' one, so loading a Checked setting rewrites the Run registry entry with the
                 ' current executable path.
@@ -32,23 +32,23 @@ Public Class Settings
             End If
 
             'Load daily and monthly limit in textboxes so that the user knows what are the current limits set
-            daily_txt.Text = sett_path.Tables(0).Rows(i)(6)
-            monthly_txt.Text = sett_path.Tables(0).Rows(i)(7)
+            daily_txt.Text = settings_ds.Tables(0).Rows(i)(6)
+            monthly_txt.Text = settings_ds.Tables(0).Rows(i)(7)
         Next
     End Sub
     Private Sub SaveTheSettingFile()
         Dim settings_path As String = "\Bandwidth Usage Monitor\settings.xml" ' Setting file for the program
-        Dim sett_path As New DataSet ' Dataset for settings file
+        Dim settings_ds As New DataSet ' Dataset for settings file
 
         ' The file is read first so columns other than 0, 1, 6 and 7 are written back unchanged.
-        sett_path.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path)
-        sett_path.Tables(0).Rows(0)(0) = cmb_network.SelectedItem ' update the network to monitor
+        settings_ds.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path)
+        settings_ds.Tables(0).Rows(0)(0) = cmb_network.SelectedItem ' update the network to monitor
         ' ToString gives "Checked" or "Unchecked", the same text Settings_Load compares against.
-        sett_path.Tables(0).Rows(0)(1) = startup_chk.CheckState.ToString ' update the startup option
-        sett_path.Tables(0).Rows(0)(6) = daily_txt.Text ' update the daily limit
-        sett_path.Tables(0).Rows(0)(7) = monthly_txt.Text ' update the monthly limit
-        sett_path.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path) ' Finally, write the changes back to the xml file
-        sett_path.Dispose() ' Free up resources
+        settings_ds.Tables(0).Rows(0)(1) = startup_chk.CheckState.ToString ' update the startup option
+        settings_ds.Tables(0).Rows(0)(6) = daily_txt.Text ' update the daily limit
+        settings_ds.Tables(0).Rows(0)(7) = monthly_txt.Text ' update the monthly limit
+        settings_ds.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & settings_path) ' Finally, write the changes back to the xml file
+        settings_ds.Dispose() ' Free up resources
     End Sub
     Private Sub btn_save_Click(sender As Object, e As EventArgs) Handles btn_save.Click
         ' With no selection SelectedItem is Nothing, which VB's = treats as equal to an empty
@@ -84,10 +84,9 @@ Public Class Settings
     End Sub
 
     Private Sub btn_Reset_Click(sender As Object, e As EventArgs) Handles btn_Reset.Click
-        Dim log_file As Integer = MsgBox("Are you sure that you want to clear all logs?", MsgBoxStyle.OkCancel) ' Warn user because this action is irreversible
+        Dim answer As MsgBoxResult = MsgBox("Are you sure that you want to clear all logs?", MsgBoxStyle.OkCancel) ' Warn user because this action is irreversible
 
-        ' MsgBoxResult.Ok is 1 and Cancel is 2.
-        If log_file = 1 Then ' Execute on ok clicked
+        If answer = MsgBoxResult.Ok Then ' Execute on ok clicked
             Dim daily As String = "\Bandwidth Usage Monitor\daily.xml" ' daily is file pointer to click where logs and setting files are located
             ' Built as yyyyMMdd with zero-padded month and day, so month 3 day 7 ends in "0307".
             Dim date_Formated As String ' StringVariable for formating date
