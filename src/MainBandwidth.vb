@@ -213,7 +213,7 @@ Public Class MainBandwidth
         Try
 
             Dim today_date As String
-            Dim displaybar As Integer
+            Dim firstrun As Integer
             'daily.xml and settings.xml creation
             If System.IO.File.Exists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\daily.xml") = False Then
                 If System.IO.Directory.Exists(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\") = False Then
@@ -303,17 +303,16 @@ Public Class MainBandwidth
             ' startup, displaybar, displaybar_left, displaybar_top, firstrun, dailylimit,
             ' monthlylimit. Reordering the writer would shift these indexes.
             Network_Name = settingsDS1.Tables(0).Rows(0)(0)
-            displaybar = settingsDS1.Tables(0).Rows(0)(5)
+            firstrun = settingsDS1.Tables(0).Rows(0)(5)
 
 
             ' The settings value is multiplied by 1024, so a dailylimit of 3 becomes 3072 MB.
             daily_limit_value = Val(settingsDS1.Tables(0).Rows(0)(6)) * 1024
             monthly_limit_value = Val(settingsDS1.Tables(0).Rows(0)(7)) * 1024
 
-            ' The displaybar variable actually holds column 5, the firstrun flag. A value of 0
-            ' resets daily.xml to a single zero row for today and sets the flag to 1, so this
-            ' block runs only once.
-            If displaybar = 0 Then  'firstime run setting
+            ' A firstrun flag of 0 resets daily.xml to a single zero row for today and sets the
+            ' flag to 1, so this block runs only once.
+            If firstrun = 0 Then  'firstime run setting
 
                 Dim filename As String
                 Dim daily_dataset As DataSet
@@ -342,11 +341,11 @@ Public Class MainBandwidth
                 daily_dataset.Dispose()
 
                 'updates the settings file so that the above part will not run next time
-                Dim settingsDS111 As New DataSet
-                settingsDS111.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\settings.xml")
-                settingsDS111.Tables(0).Rows(0)(5) = 1
-                settingsDS111.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\settings.xml")
-                settingsDS111.Dispose()
+                Dim settingsDS2 As New DataSet
+                settingsDS2.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\settings.xml")
+                settingsDS2.Tables(0).Rows(0)(5) = 1
+                settingsDS2.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Bandwidth Usage Monitor\settings.xml")
+                settingsDS2.Dispose()
 
                 ' Sampling is paused while the modal message is shown. Only Timer1 is restarted,
                 ' and it re-enables Timer2 itself once it takes a baseline.
@@ -629,16 +628,16 @@ Public Class MainBandwidth
         If DisplayBarToolStripMenuItem.Checked = True Then OnScreen.Show() Else OnScreen.Hide()
 
         Dim filename As String
-        Dim daily_DS As DataSet
+        Dim settings_DS As DataSet
         filename = "\Bandwidth Usage Monitor\settings.xml"
 
-        daily_DS = New DataSet
-        daily_DS.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & filename)
+        settings_DS = New DataSet
+        settings_DS.ReadXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & filename)
         ' Because of CheckOnClick, Checked has already been toggled before this handler runs. The
         ' settings file keeps the value that Load later reads back.
-        daily_DS.Tables(0).Rows(0)(2) = DisplayBarToolStripMenuItem.Checked
-        daily_DS.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & filename)
-        daily_DS.Dispose()
+        settings_DS.Tables(0).Rows(0)(2) = DisplayBarToolStripMenuItem.Checked
+        settings_DS.WriteXml(My.Computer.FileSystem.SpecialDirectories.MyDocuments & filename)
+        settings_DS.Dispose()
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
