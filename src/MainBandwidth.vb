@@ -610,7 +610,7 @@ Public Class MainBandwidth
         Reports.Show()
     End Sub
 
-    Private Sub ExitToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem1.Click
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         ' This lets FormClosing save the data instead of cancelling the close.
         close_form = 1
         Timer1.Enabled = False
